@@ -1,0 +1,54 @@
+Namespace DisplayUnitTypes
+''' <summary>
+''' Force per rotation. Its factor, places and name are the same as cUnitTypeStiffnessRotOverL, but
+''' it is a separate display type.
+''' </summary>
+Friend Class cUnitTypeStiffnessTransRot
+  Inherits cUnitTypeBase
+
+  Friend Overrides Function DisplayUnitType() As eDisplayUnitType
+    Return eDisplayUnitType.StiffnessTransRot
+  End Function
+
+  ''' <summary>
+  ''' Rotation has no unit factor, so only the force unit scales the value.
+  ''' </summary>
+  Friend Overrides Function ConversionFactor(ByVal inLengthFactor As Double, ByVal inForceFactor As Double, ByVal inTempFactor As Double) As Double
+
+    Return inForceFactor
+
+  End Function
+
+  ''' <summary>
+  ''' kip, kN and tonf get 4 places and the other forces get 2. Length plays no part.
+  ''' </summary>
+  Friend Overrides Function DefaultNumberDecimalPlaces(ByVal inUnitSet As cUnitSet) As Integer
+
+    Select Case inUnitSet.Force
+      Case eForce.lb
+        Return 2
+      Case eForce.kip
+        Return 4
+      Case eForce.N
+        Return 2
+      Case eForce.kN
+        Return 4
+      Case eForce.kgf
+        Return 2
+      Case eForce.tonf
+        Return 4
+      Case Else
+        Return 2
+    End Select
+  End Function
+
+  Friend Overrides Function DefaultZeroTolerance(ByVal inUnitSet As cUnitSet) As Double
+    Return GetDefaultZeroToleranceFromDecimalPlaces(DefaultNumberDecimalPlaces(inUnitSet))
+  End Function
+
+  Friend Overrides Function Name(ByVal lengthUnit As eLength, ByVal forceUnit As eForce, ByVal temperatureUnit As eTemperature, Optional ByVal lengthUnitSpecial As eLengthSpecial = eLengthSpecial.NotApplicable, Optional ByVal useSpecialUnitName As Boolean = True, Optional ByVal suppressUnitlessText As Boolean = False) As String
+    Return mUnitsNameHelper.Force(forceUnit) & "/" & mUnitsNameHelper.Rotation()
+  End Function
+
+End Class
+End Namespace
