@@ -224,9 +224,9 @@ Namespace Formatting
         Private Function RoundValue_BySigFigs_GetRoundedValue(ByVal inValue As Double, ByVal inNumSigFigs As Integer) As Double
 
             ' Begin the rounding including specified number of significant figures
-            Dim tempNumDisplayDigits As Integer = inNumSigFigs - 1 - CInt(Math.Log10(Math.Abs(inValue)))
+            Dim tempNumDisplayDigits As Integer = inNumSigFigs - 1 - CInt(Math.Floor(Math.Log10(Math.Abs(inValue))))
 
-            ' CInt rounds the base-10 logarithm to the nearest integer. For 3 figures of 1234.5,
+            ' The floor of the base-10 logarithm is the order of magnitude. For 3 figures of 1234.5,
             ' Log10 is 3.09, which gives 3 - 1 - 3 = -1, so the value is rounded to tens.
             If tempNumDisplayDigits >= 0 Then
                 ' Math.Round here uses its default midpoint rule, which is to even, unlike the
