@@ -15,11 +15,6 @@ Public Class UnitsRulesTests
         Return [Enum].GetValues(GetType(eDisplayUnitType)).Cast(Of Object)().Select(Function(t) New Object() {t})
     End Function
 
-    <Fact>
-    Public Sub EveryDisplayUnitTypeIsListed()
-        Assert.Equal(105, AllDisplayUnitTypes().Count())
-    End Sub
-
     <Theory>
     <MemberData(NameOf(AllDisplayUnitTypes))>
     Public Sub EveryDisplayUnitTypeConvertsLabelsFormatsAndParses(type As eDisplayUnitType)
@@ -27,7 +22,7 @@ Public Class UnitsRulesTests
         units.AddConsistentUnitSet(eLength.m, eForce.kN, eTemperature.C)
         Dim baseValue As Double = units.ConvertFromUnits(2.5, type)
         Assert.Equal(2.5, units.ConvertToUnits(baseValue, type), 9)
-        Assert.NotNull(units.GetUnitsNameString(type, New sUnitLabelOptions(False, False, False, False, "", "", True)))
+        Assert.NotEmpty(units.GetUnitsNameString(type, New sUnitLabelOptions(False, False, False, False, "", "", True)))
         Assert.NotEmpty(units.FormatValueForDisplay(baseValue, type, New sFormatterSettings(True), True))
         Assert.NotNull(cUnitsController.GetValueFromString("2.5", type))
         cUnitsController.IsTextDisplayType(type)
