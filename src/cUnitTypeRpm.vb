@@ -37,7 +37,7 @@ Friend Class cUnitTypeRpm
   End Function
 
   Friend Overrides Function Name(ByVal lengthUnit As eLength, ByVal forceUnit As eForce, ByVal temperatureUnit As eTemperature, Optional ByVal lengthUnitSpecial As eLengthSpecial = eLengthSpecial.NotApplicable, Optional ByVal useSpecialUnitName As Boolean = True, Optional ByVal suppressUnitlessText As Boolean = False) As String
-    Return "RPM/" & mUnitsNameHelper.Sec()
+    Return "RPM"
   End Function
 
 End Class

@@ -21,9 +21,9 @@ Public Class cUnitsController
   Private m_ConsistentUnitSets As List(Of cUnitSet)
   ''' <summary>
   ''' Index into m_ConsistentUnitSets. Any value outside the list means the base set is active,
-  ''' including the default 0 while the list is empty.
+  ''' including the default -1.
   ''' </summary>
-  Private m_ActiveUnitSet As Integer
+  Private m_ActiveUnitSet As Integer = -1
 
   Private m_FactorsToBase_Length As Dictionary(Of eLength, Double)
   Private m_FactorsToBase_Force As Dictionary(Of eForce, Double)
@@ -457,7 +457,7 @@ Public Class cUnitsController
   ''' </summary>
   ''' <returns>cUnitSet comprised of the Active length/force/temperature units in the controller.</returns>
   Public Function GetActiveUnitSet() As cUnitSet
-    ' Any index outside the list means the base set, including the initial 0 with an empty list
+    ' Any index outside the list means the base set, including the initial -1
     ' and the -1 set by RemoveUnitSet. The clone means changes to the returned set never reach the
     ' controller.
     If (m_ActiveUnitSet < 0) OrElse (m_ActiveUnitSet > m_ConsistentUnitSets.Count - 1) Then

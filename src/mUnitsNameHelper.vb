@@ -208,7 +208,7 @@ Friend Module mUnitsNameHelper
 
         ' Mass is written as force times seconds squared over length, since force equals mass
         ' times acceleration. With m, N maps to kg and kN maps to ton.
-        If MyLengthUnit = eLength.m Then
+        If MyLengthUnit = eLength.m AndAlso useSpecialUnitName Then
             Select Case MyForceUnit
                 Case eForce.N : unitName = "kg"
                 Case eForce.kN : unitName = "ton" ' Unfortunately, this is not a SI standard unit, but it is what it is.

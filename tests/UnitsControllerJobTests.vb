@@ -89,6 +89,9 @@ Public Class UnitsControllerJobTests
         Dim settings As New sFormatterSettings(True)
         settings.CustomNumDecimalPlaces = 1
         Assert.Equal(1.3, units.RoundValueForDisplay(15.0, eDisplayUnitType.Length, settings, True))
+        settings.RoundingType = sFormatterSettings.eRoundingType.SignificantFigures
+        settings.CustomZeroTolerance = 0.0
+        Assert.Equal(0.0, units.RoundValueForDisplay(0.0, eDisplayUnitType.Length, settings, True))
         Assert.Throws(Of ArgumentException)(Sub() settings.CustomNumSigFigs = -1)
     End Sub
 
@@ -98,6 +101,7 @@ Public Class UnitsControllerJobTests
         Assert.Equal(" (ft2)", units.GetUnitsNameString(eDisplayUnitType.Length2))
         Assert.Equal("kip-ft2", cUnitsController.GetUnitsNameString(eDisplayUnitType.WeightTimesL2, units.GetActiveUnitSet(), New sUnitLabelOptions(False, True, False, False, "", "", True)))
         Assert.Equal("", units.GetUnitsNameString(eDisplayUnitType.UnitlessDouble))
+        Assert.Equal(" (RPM)", units.GetUnitsNameString(eDisplayUnitType.rpm))
     End Sub
 
     <Fact>

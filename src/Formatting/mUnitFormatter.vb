@@ -108,9 +108,9 @@ Namespace Formatting
             End If
 
             ' The comparison is strict. A value equal to the tolerance is kept, and a tolerance of
-            ' 0 or less never zeroes anything. Abs makes the test symmetric, so -0.004 with a
+            ' 0 or less zeroes only 0 itself. Abs makes the test symmetric, so -0.004 with a
             ' tolerance of 0.01 becomes 0.
-            If Math.Abs(inValue) < tolerance Then
+            If Math.Abs(inValue) < tolerance OrElse inValue = 0 Then
                 Return True
             Else
                 Return False
@@ -219,7 +219,7 @@ Namespace Formatting
         ''' <summary>
         ''' Rounds to inNumSigFigs figures counted from the leading digit. A zero input makes Log10
         ''' return negative infinity, which CInt cannot convert, so zero must be caught before this
-        ''' point, as the zero tolerance does when it is above zero.
+        ''' point, as the zero tolerance does.
         ''' </summary>
         Private Function RoundValue_BySigFigs_GetRoundedValue(ByVal inValue As Double, ByVal inNumSigFigs As Integer) As Double
 
