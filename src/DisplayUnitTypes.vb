@@ -1,7 +1,3 @@
-Imports ZENLELIX.Units.DisplayUnitTypes.UnitsSignsHelper
-Imports ZENLELIX.Units.DisplayUnitTypes.UnitsNameHelper
-Imports ZENLELIX.FileOps
-
 Namespace DisplayUnitTypes
 
 ''' <summary>
