@@ -93,7 +93,7 @@ Namespace DisplayUnitTypes
     ''' This follows the decimal places, so a change to the table also changes the tolerance.
     ''' </summary>
     Friend Overrides Function DefaultZeroTolerance(ByVal inUnitSet As cUnitSet) As Double
-      Return Me.GetDefaultZeroToleranceFromDecimalPlaces(Me.DefaultNumberDecimalPlaces(inUnitSet))
+      Return GetDefaultZeroToleranceFromDecimalPlaces(Me.DefaultNumberDecimalPlaces(inUnitSet))
     End Function
 
     Friend Overrides Function Name(ByVal lengthUnit As eLength, ByVal forceUnit As eForce, ByVal temperatureUnit As eTemperature, Optional ByVal lengthUnitSpecial As eLengthSpecial = eLengthSpecial.NotApplicable, Optional ByVal useSpecialUnitName As Boolean = True, Optional ByVal suppressUnitlessText As Boolean = False) As String

@@ -89,7 +89,7 @@ Namespace DisplayUnitTypes
     ''' This is tied to the decimal places above, so both change together.
     ''' </summary>
     Friend Overrides Function DefaultZeroTolerance(ByVal inUnitSet As cUnitSet) As Double
-      Return Me.GetDefaultZeroToleranceFromDecimalPlaces(Me.DefaultNumberDecimalPlaces(inUnitSet))
+      Return GetDefaultZeroToleranceFromDecimalPlaces(Me.DefaultNumberDecimalPlaces(inUnitSet))
     End Function
 
     Friend Overrides Function Name(ByVal lengthUnit As eLength, ByVal forceUnit As eForce, ByVal temperatureUnit As eTemperature, Optional ByVal lengthUnitSpecial As eLengthSpecial = eLengthSpecial.NotApplicable, Optional ByVal useSpecialUnitName As Boolean = True, Optional ByVal suppressUnitlessText As Boolean = False) As String

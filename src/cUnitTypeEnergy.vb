@@ -94,7 +94,7 @@ Namespace DisplayUnitTypes
     ''' This follows the table, so edits there move the tolerance too.
     ''' </summary>
     Friend Overrides Function DefaultZeroTolerance(ByVal inUnitSet As cUnitSet) As Double
-      Return Me.GetDefaultZeroToleranceFromDecimalPlaces(Me.DefaultNumberDecimalPlaces(inUnitSet))
+      Return GetDefaultZeroToleranceFromDecimalPlaces(Me.DefaultNumberDecimalPlaces(inUnitSet))
     End Function
 
     ''' <summary>
