@@ -16,7 +16,7 @@ Friend Class cUnitTypeSliderRate
   ''' </summary>
   Friend Overrides Function ConversionFactor(ByVal inLengthFactor As Double, ByVal inForceFactor As Double, ByVal inTempFactor As Double) As Double
 
-    Return 1 / CDbl(inLengthFactor)
+    Return 1 / inLengthFactor
 
   End Function
 

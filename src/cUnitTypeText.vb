@@ -29,8 +29,7 @@ Namespace DisplayUnitTypes
         End Function
 
         Friend Overrides Function DefaultZeroTolerance(ByVal inUnitSet As cUnitSet) As Double
-            Dim zDefaultNumberDecimalPlaces As Integer = DefaultNumberDecimalPlaces(inUnitSet)
-            Return GetDefaultZeroToleranceFromDecimalPlaces(zDefaultNumberDecimalPlaces)
+            Return GetDefaultZeroToleranceFromDecimalPlaces(DefaultNumberDecimalPlaces(inUnitSet))
         End Function
 
         Friend Overrides Function IsTextUnitType() As Boolean

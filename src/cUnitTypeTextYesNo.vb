@@ -28,8 +28,7 @@ Namespace DisplayUnitTypes
 
         Friend Overrides Function DefaultZeroTolerance(ByVal inUnitSet As cUnitSet) As Double
             ' The tolerance comes from zero decimal places, the same as Text.
-            Dim zDefaultNumberDecimalPlaces As Integer = DefaultNumberDecimalPlaces(inUnitSet)
-            Return GetDefaultZeroToleranceFromDecimalPlaces(zDefaultNumberDecimalPlaces)
+            Return GetDefaultZeroToleranceFromDecimalPlaces(DefaultNumberDecimalPlaces(inUnitSet))
         End Function
 
         Friend Overrides Function IsTextUnitType() As Boolean

@@ -22,8 +22,7 @@ Namespace DisplayUnitTypes
         End Function
 
         Friend Overrides Function DefaultZeroTolerance(ByVal inUnitSet As cUnitSet) As Double
-            Dim zDefaultNumberDecimalPlaces As Integer = DefaultNumberDecimalPlaces(inUnitSet)
-            Return GetDefaultZeroToleranceFromDecimalPlaces(zDefaultNumberDecimalPlaces)
+            Return GetDefaultZeroToleranceFromDecimalPlaces(DefaultNumberDecimalPlaces(inUnitSet))
         End Function
 
         Friend Overrides Function Name(lengthUnit As eLength, forceUnit As eForce, temperatureUnit As eTemperature, Optional lengthUnitSpecial As eLengthSpecial = eLengthSpecial.NotApplicable, Optional useSpecialUnitName As Boolean = True, Optional suppressUnitlessText As Boolean = False) As String

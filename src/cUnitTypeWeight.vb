@@ -44,8 +44,7 @@ Namespace DisplayUnitTypes
         Friend Overrides Function DefaultZeroTolerance(ByVal inUnitSet As cUnitSet) As Double
             ' Tolerance is derived from the force-dependent places, so switching force units
             ' changes what counts as zero.
-            Dim zDefaultNumberDecimalPlaces As Integer = DefaultNumberDecimalPlaces(inUnitSet)
-            Return GetDefaultZeroToleranceFromDecimalPlaces(zDefaultNumberDecimalPlaces)
+            Return GetDefaultZeroToleranceFromDecimalPlaces(DefaultNumberDecimalPlaces(inUnitSet))
         End Function
 
         Friend Overrides Function Name(lengthUnit As eLength, forceUnit As eForce, temperatureUnit As eTemperature, Optional lengthUnitSpecial As eLengthSpecial = eLengthSpecial.NotApplicable, Optional useSpecialUnitName As Boolean = True, Optional suppressUnitlessText As Boolean = False) As String

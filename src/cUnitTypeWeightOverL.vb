@@ -136,8 +136,7 @@ Namespace DisplayUnitTypes
 
         Friend Overrides Function DefaultZeroTolerance(ByVal inUnitSet As cUnitSet) As Double
             ' This tolerance inherits both the force and the length dependence of the table above.
-            Dim zDefaultNumberDecimalPlaces As Integer = DefaultNumberDecimalPlaces(inUnitSet)
-            Return GetDefaultZeroToleranceFromDecimalPlaces(zDefaultNumberDecimalPlaces)
+            Return GetDefaultZeroToleranceFromDecimalPlaces(DefaultNumberDecimalPlaces(inUnitSet))
         End Function
 
         Friend Overrides Function Name(lengthUnit As eLength, forceUnit As eForce, temperatureUnit As eTemperature, Optional lengthUnitSpecial As eLengthSpecial = eLengthSpecial.NotApplicable, Optional useSpecialUnitName As Boolean = True, Optional suppressUnitlessText As Boolean = False) As String

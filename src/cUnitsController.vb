@@ -221,13 +221,10 @@ Public Class cUnitsController
   ''' <param name="inTempUnit">temperature unit to multiply value by conversion factor to the base units of inType.</param>
   ''' <returns>inValue converted from the specified units to the base units.</returns>
   Public Overloads Function ConvertFromUnits(inValue As Double, inType As eDisplayUnitType, inLengthUnit As eLength, inForceUnit As eForce, inTempUnit As eTemperature) As Double
-    Dim convertedValue As Double = inValue
-
     ' Absolute temperatures need the 32-degree offset, which a multiplicative factor cannot carry,
     ' so they skip GetConversionFactor entirely.
     If inType = eDisplayUnitType.TempAbsolute Then
-      convertedValue = ConvertAbsTemp(inValue, inTempUnit, m_BaseUnitSet.Temperature)
-      Return convertedValue
+      Return ConvertAbsTemp(inValue, inTempUnit, m_BaseUnitSet.Temperature)
     End If
 
     ' Multiplying moves the value from the given units into the base units. ConvertToUnits divides
@@ -277,7 +274,7 @@ Public Class cUnitsController
       Dim conversionFactor As Double = GetConversionFactor(inType, inLengthUnit, inForceUnit, inTempUnit)
       ' Dividing by the same factor undoes ConvertFromUnits, taking a base-unit value into the
       ' given units.
-      convertedValue = inValue * 1.0 / conversionFactor
+      convertedValue = inValue / conversionFactor
     End If
 
     Return convertedValue
@@ -301,9 +298,9 @@ Public Class cUnitsController
     ' Dictionary lookups throw KeyNotFoundException for any unit not filled in by
     ' CalculateToBaseFactors, such as NotApplicable. All three lookups run whatever inType is, so
     ' every unit passed in must be listed.
-    Dim lengthConversionFactor As Double = CDbl(m_FactorsToBase_Length(inLengthUnit))
-    Dim forceConversionFactor As Double = CDbl(m_FactorsToBase_Force(inForceUnit))
-    Dim tempConversionFactor As Double = CDbl(m_FactorsToBase_Temp(inTempUnit))
+    Dim lengthConversionFactor As Double = m_FactorsToBase_Length(inLengthUnit)
+    Dim forceConversionFactor As Double = m_FactorsToBase_Force(inForceUnit)
+    Dim tempConversionFactor As Double = m_FactorsToBase_Temp(inTempUnit)
 
     Dim unitHelper As DisplayUnitTypes.cUnitTypeBase = mEnumHelper.CreateUnitEnumClass(inType)
     Return unitHelper.ConversionFactor(lengthConversionFactor, forceConversionFactor, tempConversionFactor)

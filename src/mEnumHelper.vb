@@ -35,7 +35,6 @@ Friend Module mEnumHelper
         Dim outUnitsClass As DisplayUnitTypes.cUnitTypeBase = Nothing
 
         Dim unitsType As Type = GetType(eDisplayUnitType)
-        Dim nameString As String = unitsType.ToString()
 
         ' The Description-free attribute on the constant picks the class to build. An
         ' undefined enum value has no name, and GetField then throws before the attribute

@@ -396,9 +396,8 @@ Namespace Formatting
                                         ByVal inDisplayUnitSet As cUnitSet, _
                                         ByVal inFormatSettings As sFormatterSettings) As String
 
-            Dim outValue As String = inValue
             Dim UnitLabel As String = cUnitsController.GetUnitsNameString(inDisplayUnitObj.DisplayUnitType(), inDisplayUnitSet, inFormatSettings.UnitLabelSettings)
-            Return outValue + UnitLabel
+            Return inValue + UnitLabel
 
         End Function
 
