@@ -3,7 +3,7 @@ Imports Xunit
 Imports ZENLELIX.Units
 
 ''' <summary>
-''' The rules, branches and error paths that the jobs rest on, through cUnitsController.
+''' The rules, branches and error paths of conversion, formatting and labels, through cUnitsController.
 ''' </summary>
 Public Class UnitsRulesTests
 
@@ -37,8 +37,8 @@ Public Class UnitsRulesTests
     <InlineData(eDisplayUnitType.DampEffRot, "kip-ft-s/rad", 12000.0)>
     <InlineData(eDisplayUnitType.DampEffTransOverL, "kip-s/ft2", 1000.0 / 144.0)>
     <InlineData(eDisplayUnitType.ConvergenceTol, "Unitless", 1.0)>
-    Public Sub AddedDisplayTypesConvertLabelAndFormat(type As eDisplayUnitType, label As String, toBaseFactor As Double)
-        Dim units As cUnitsController = UnitsControllerJobTests.USController()
+    Public Sub DisplayTypesConvertLabelAndFormat(type As eDisplayUnitType, label As String, toBaseFactor As Double)
+        Dim units As cUnitsController = UnitsControllerTests.USController()
         Assert.Equal(toBaseFactor, units.ConvertFromUnits(1.0, type), 9)
         Assert.Equal(label, units.GetUnitsNameString(type, New sUnitLabelOptions(False, False, False, False, "", "", True)))
         Dim settings As New sFormatterSettings(True)
@@ -77,7 +77,7 @@ Public Class UnitsRulesTests
 
     <Fact>
     Public Sub ZeroToleranceZeroesSmallValuesBeforeRounding()
-        Dim units As cUnitsController = UnitsControllerJobTests.USController()
+        Dim units As cUnitsController = UnitsControllerTests.USController()
         Dim settings As New sFormatterSettings(True)
         settings.RoundingType = sFormatterSettings.eRoundingType.None
         ' ft lengths show 5 places, so anything under 1E-05 ft is zero.
@@ -94,7 +94,7 @@ Public Class UnitsRulesTests
 
     <Fact>
     Public Sub DecimalPlacesRoundAwayFromZeroAndKeepExponents()
-        Dim units As cUnitsController = UnitsControllerJobTests.USController()
+        Dim units As cUnitsController = UnitsControllerTests.USController()
         Dim settings As New sFormatterSettings(True)
         settings.CustomNumDecimalPlaces = 2
         settings.CustomZeroTolerance = 0.0
@@ -105,7 +105,7 @@ Public Class UnitsRulesTests
 
     <Fact>
     Public Sub SignificantFiguresCountFromTheLeadingDigit()
-        Dim units As cUnitsController = UnitsControllerJobTests.USController()
+        Dim units As cUnitsController = UnitsControllerTests.USController()
         Dim settings As New sFormatterSettings(True)
         settings.RoundingType = sFormatterSettings.eRoundingType.SignificantFigures
         ' Without a custom count, 4 figures.
@@ -120,7 +120,7 @@ Public Class UnitsRulesTests
 
     <Fact>
     Public Sub PaddingAndTrailingZeroRemoval()
-        Dim units As cUnitsController = UnitsControllerJobTests.USController()
+        Dim units As cUnitsController = UnitsControllerTests.USController()
         Dim settings As New sFormatterSettings(True)
         settings.RemoveTrailingZeros = False
         Assert.Equal("1.50000", units.FormatValueForDisplay(18.0, eDisplayUnitType.Length, settings, True))
@@ -132,7 +132,7 @@ Public Class UnitsRulesTests
 
     <Fact>
     Public Sub LabelOptionsWrapTheNameInOrder()
-        Dim units As cUnitsController = UnitsControllerJobTests.USController()
+        Dim units As cUnitsController = UnitsControllerTests.USController()
         Dim options As New sUnitLabelOptions(True, True, True, True, "[", "]", True)
         Assert.Equal(vbCrLf & " [ft" & ChrW(&HB2) & "]", units.GetUnitsNameString(eDisplayUnitType.Length2, options))
         Assert.Equal("", units.GetUnitsNameString(eDisplayUnitType.DampRatio, options))

@@ -3,9 +3,9 @@ Imports Xunit
 Imports ZENLELIX.Units
 
 ''' <summary>
-''' One test for each job a caller has (../shared/JOBS.md), through cUnitsController.
+''' One test for each task a caller gives cUnitsController, through its public members.
 ''' </summary>
-Public Class UnitsControllerJobTests
+Public Class UnitsControllerTests
 
     Public Sub New()
         CultureInfo.CurrentCulture = CultureInfo.InvariantCulture
@@ -21,7 +21,7 @@ Public Class UnitsControllerJobTests
     End Function
 
     <Fact>
-    Public Sub Job1_ControllerKeepsBaseUnitsAndGravity()
+    Public Sub ControllerKeepsBaseUnitsAndGravity()
         Dim metric As New cUnitsController(eLength.mm, eForce.N, eTemperature.C)
         Assert.Equal(eLength.mm, metric.BaseLength)
         Assert.Equal(eForce.N, metric.BaseForce)
@@ -42,7 +42,7 @@ Public Class UnitsControllerJobTests
     End Sub
 
     <Fact>
-    Public Sub Job2_ConvertsBetweenBaseAndDisplayUnits()
+    Public Sub ConvertsBetweenBaseAndDisplayUnits()
         Dim units As cUnitsController = USController()
         Assert.Equal(12.0, units.ConvertFromUnits(1.0, eDisplayUnitType.Length), 9)
         Assert.Equal(1.0, units.ConvertToUnits(144.0, eDisplayUnitType.Length2), 9)
@@ -54,7 +54,7 @@ Public Class UnitsControllerJobTests
     End Sub
 
     <Fact>
-    Public Sub Job3_ManagesConsistentUnitSets()
+    Public Sub ManagesConsistentUnitSets()
         Dim units As New cUnitsController(eLength.inch, eForce.lb, eTemperature.F)
         Assert.Equal(0, units.AddConsistentUnitSet(eLength.ft, eForce.kip, eTemperature.F))
         Assert.Equal(1, units.AddConsistentUnitSet(New cUnitSet(eLength.m, eForce.kN, eTemperature.C), False))
@@ -75,7 +75,7 @@ Public Class UnitsControllerJobTests
     End Sub
 
     <Fact>
-    Public Sub Job4_FormatsValueForDisplay()
+    Public Sub FormatsValueForDisplay()
         Dim units As cUnitsController = USController()
         Dim settings As New sFormatterSettings(True)
         settings.IncludeUnitLabel = True
@@ -84,7 +84,7 @@ Public Class UnitsControllerJobTests
     End Sub
 
     <Fact>
-    Public Sub Job5_RoundsValueForDisplay()
+    Public Sub RoundsValueForDisplay()
         Dim units As cUnitsController = USController()
         Dim settings As New sFormatterSettings(True)
         settings.CustomNumDecimalPlaces = 1
@@ -96,7 +96,7 @@ Public Class UnitsControllerJobTests
     End Sub
 
     <Fact>
-    Public Sub Job6_BuildsUnitLabels()
+    Public Sub BuildsUnitLabels()
         Dim units As cUnitsController = USController()
         Assert.Equal(" (ft2)", units.GetUnitsNameString(eDisplayUnitType.Length2))
         Assert.Equal("kip-ft2", cUnitsController.GetUnitsNameString(eDisplayUnitType.WeightTimesL2, units.GetActiveUnitSet(), New sUnitLabelOptions(False, True, False, False, "", "", True)))
@@ -105,14 +105,14 @@ Public Class UnitsControllerJobTests
     End Sub
 
     <Fact>
-    Public Sub Job7_AddsAndRemovesSuperscripts()
+    Public Sub AddsAndRemovesSuperscripts()
         Dim withSuperscripts As String = cUnitsController.AddSuperscriptsToUnitName("in2 in3 in4 in5 in6 in7")
         Assert.Equal("in" & ChrW(&HB2) & " in" & ChrW(&HB3) & " in" & ChrW(&H2074) & " in" & ChrW(&H2075) & " in" & ChrW(&H2076) & " in7", withSuperscripts)
         Assert.Equal("in2 in3 in4 in5 in6 in7", cUnitsController.RemoveSuperscriptsFromUnitName(withSuperscripts))
     End Sub
 
     <Fact>
-    Public Sub Job8_GivesStandardUnitSystems()
+    Public Sub GivesStandardUnitSystems()
         Dim database As cUnitSet = Nothing
         Dim display As cUnitSet = Nothing
         cUnitsController.GetUnitsFromStandardUnitCombination(eDefaultUnitSystem.USCustomary, database, display)
@@ -127,7 +127,7 @@ Public Class UnitsControllerJobTests
     End Sub
 
     <Fact>
-    Public Sub Job9_ParsesTypedValuesFromText()
+    Public Sub ParsesTypedValuesFromText()
         Assert.Equal(Of Object)(4.0, cUnitsController.GetValueFromString("3.5", eDisplayUnitType.UnitlessInteger))
         Assert.Equal(Of Object)(2.25, cUnitsController.GetValueFromString("2.25", eDisplayUnitType.Length))
         Assert.Equal(Of Object)("2.25 m", cUnitsController.GetValueFromString("2.25 m", eDisplayUnitType.Text))
@@ -135,7 +135,7 @@ Public Class UnitsControllerJobTests
     End Sub
 
     <Fact>
-    Public Sub Job10_TellsTextTypes()
+    Public Sub TellsTextTypes()
         Assert.True(cUnitsController.IsTextDisplayType(eDisplayUnitType.Text))
         Assert.True(cUnitsController.IsTextDisplayType(eDisplayUnitType.TextYesNo))
         Assert.False(cUnitsController.IsTextDisplayType(eDisplayUnitType.UnitlessInteger))
