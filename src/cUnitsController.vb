@@ -675,7 +675,7 @@ Public Class cUnitsController
 #Region " Standard Unitsets "
 
   ''' <summary>
-  ''' Set inDatabaseUnits and inDisplayUnits based on inUnitSystem.
+  ''' Set outDatabaseUnits and outDisplayUnits based on inUnitSystem.
   ''' </summary>
   ''' <remarks>An exception is thrown if an unknown unit combination is encountered.</remarks>
   Public Shared Sub GetUnitsFromStandardUnitCombination(inUnitSystem As eDefaultUnitSystem, ByRef outDatabaseUnits As cUnitSet, ByRef outDisplayUnits As cUnitSet)
